@@ -22,6 +22,7 @@ Public NotInheritable Class Store
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If MsgBox("Are you sure ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "Citrix Receiver CmdLine GUI") = MsgBoxResult.Yes Then
             DataGridView1.Rows.Clear()
+            DataGridView1.AllowUserToAddRows = True
         End If
     End Sub
 

@@ -85,11 +85,14 @@ Public Class StoreTests
         Using form As New Store
             form.Show()
             Dim stores = Grid(form)
+            TypeStores(stores, 10)
             Assert.Equal({"Are you sure ?"}, Answering("No", Sub() Click(form, "Button1")))
-            Assert.Equal("Storetest", stores.Rows(0).Cells(0).Value)
+            Assert.Equal(10, stores.RowCount)
 
+            ' From ten stores, where adding is off, Clear brings the blank line back.
             Answering("Yes", Sub() Click(form, "Button1"))
-            Assert.True(stores.Rows.Cast(Of DataGridViewRow).All(Function(r) r.IsNewRow))
+            Assert.Equal(1, stores.RowCount)
+            Assert.True(stores.Rows(0).IsNewRow)
         End Using
     End Sub
 
