@@ -31,7 +31,7 @@ Public Class StoreTests
         events(key).DynamicInvoke(grid, New DataGridViewRowEventArgs(row))
     End Sub
 
-    ' The user types stores into the blank line until the sample and they make the count given.
+    ' The user types stores into the blank line until the list holds the count given.
     Private Shared Sub TypeStores(grid As DataGridView, count As Integer)
         For i = grid.RowCount To count
             grid.Rows.Add("Store" & i, "https://sf" & i & ".example.org", "/Citrix/Store" & i)
