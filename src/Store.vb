@@ -64,7 +64,8 @@ Public NotInheritable Class Store
 
             Next
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Citrix Receiver CmdLine GUI")
+            Exit Sub
         End Try
         Close()
     End Sub

@@ -113,6 +113,11 @@ Public Class StoreTests
             Assert.Equal({"IIS path is required in line 3"}, Answering("OK", Sub() Click(form, "Button2")))
             Assert.True(stores.Rows(2).Selected)
             Assert.True(form.Visible)
+
+            ' .NET's grid holds DBNull in a cleared cell, and comparing it with "" throws: Close reports it and stays open.
+            stores.Rows(2).SetValues(DBNull.Value, "http://sales.example.org", "/Citrix/Sales")
+            Assert.Single(Answering("OK", Sub() Click(form, "Button2")))
+            Assert.True(form.Visible)
         End Using
     End Sub
 
