@@ -42,7 +42,7 @@ Public NotInheritable Class Store
                     End If
                     ' A missing value compares equal to "", so OrElse stops before ToString is
                     ' called on Nothing.
-                    If row.Cells(1).Value = "" OrElse (Not row.Cells(1).Value.ToString.Contains("http://") And Not (row.Cells(1).Value.ToString.Contains("https://"))) Then
+                    If row.Cells(1).Value = "" OrElse (Not row.Cells(1).Value.ToString.StartsWith("http://") And Not (row.Cells(1).Value.ToString.StartsWith("https://"))) Then
                         MsgBox("FQDN with http or https prefix is required in line " & counter, MsgBoxStyle.Critical, "Citrix Receiver CmdLine GUI")
                         errflag = True
                     End If
@@ -52,7 +52,7 @@ Public NotInheritable Class Store
                     End If
                     ' The path gets its leading slash even when the row fails, for example "Store"
                     ' becomes "/Store".
-                    If row.Cells(2).Value IsNot Nothing AndAlso Not row.Cells(2).Value.ToString.StartsWith("/") Then
+                    If row.Cells(2).Value <> "" AndAlso Not row.Cells(2).Value.ToString.StartsWith("/") Then
                         row.Cells(2).Value = "/" & row.Cells(2).Value
                     End If
                     ' Checking stops at the first failing row, and the dialog stays open.
